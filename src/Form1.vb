@@ -1,7 +1,11 @@
 Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If My.Computer.FileSystem.DirectoryExists("C:\RuneStar\") Then
-            My.Computer.FileSystem.DeleteDirectory("C:\RuneStar\", FileIO.DeleteDirectoryOption.DeleteAllContents)
+            Try
+                My.Computer.FileSystem.DeleteDirectory("C:\RuneStar\", FileIO.DeleteDirectoryOption.DeleteAllContents)
+            Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                MessageBox.Show("Could not remove all of C:\RuneStar\ (" & ex.Message & "). Please close RuneStar and try again, or remove what is left yourself.")
+            End Try
         Else
             MessageBox.Show("Could not find C:\RuneStar\. It may have already been removed, if not please try and remove it yourself.")
         End If

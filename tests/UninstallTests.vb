@@ -38,6 +38,26 @@ Public Class UninstallTests
     End Sub
 
     <Fact>
+    Public Sub TellsWhatItCouldNotRemoveAndGoesOn()
+        Dim locked = Path.Combine(Folder, "file.txt")
+        Directory.CreateDirectory(Folder)
+        File.WriteAllText(locked, "")
+        File.WriteAllText(Shortcut, "")
+        ' An immutable file stands in for one that the running client holds open.
+        Process.Start("chattr", "+i """ & locked & """").WaitForExit()
+        Try
+            Dim form As New Form1()
+
+            Assert.Equal(2, PressUninstall(form))
+            Assert.True(File.Exists(locked))
+            Assert.False(File.Exists(Shortcut))
+            Assert.True(form.IsDisposed)
+        Finally
+            Process.Start("chattr", "-i """ & locked & """").WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TellsWhatItCouldNotFind()
         Dim form As New Form1()
 
